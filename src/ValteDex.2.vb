@@ -211,22 +211,22 @@ Partial Public Class ValteDex
     End Sub
 
 
-    Private Sub rMemA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rMemA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rMemA1.Click
         ' Commas are removed before appending, matching what cmdEquals_Click leaves in the entry.
         Calculo.Text = Calculo.Text + memA1.Text.Replace(",", "")
     End Sub
-    Private Sub rMemA2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rMemA2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rMemA2.Click
         Calculo.Text = Calculo.Text + memA2.Text.Replace(",", "")
     End Sub
 
-    Private Sub rMemA3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rMemA3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rMemA3.Click
         Calculo.Text = Calculo.Text + memA3.Text.Replace(",", "")
     End Sub
 
-    Private Sub rMemA4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rMemA4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rMemA4.Click
         Calculo.Text = Calculo.Text + memA4.Text.Replace(",", "")
     End Sub
-    Private Sub rMemA5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rMemA5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rMemA5.Click
         Calculo.Text = Calculo.Text + memA5.Text.Replace(",", "")
 
     End Sub
