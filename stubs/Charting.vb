@@ -140,7 +140,8 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             End Using
             For i As Integer = 0 To spots.Length - 1
                 g.FillEllipse(Brushes.Black, spots(i).X - 3, spots(i).Y - 3, 6, 6)
-                g.DrawString(s.Points(i).Label, Font, Brushes.Black, spots(i).X, spots(i).Y - Font.Height - 3)
+                Dim size As SizeF = g.MeasureString(s.Points(i).Label, Font)
+                g.DrawString(s.Points(i).Label, Font, Brushes.Black, spots(i).X - size.Width / 2, spots(i).Y - Font.Height - 3)
             Next
         End Sub
 
