@@ -33,6 +33,14 @@ Module Helpers
         Return CType(form.Memories.Controls(name), TextBox)
     End Function
 
+    Sub AssertUnregistered(form As ValteDex)
+        Assert.True(form.Register.Visible)
+        Assert.True(form.Remove_ads.Visible)
+        Assert.True(form.WebBrowser1.Visible)
+        form.Tab.SelectedTab = form.PieChart
+        Assert.True(form.NoPie.Visible)
+    End Sub
+
     ''' <summary>
     ''' Runs action and answers each message box it opens with answer; returns how many opened.
     ''' </summary>

@@ -1,12 +1,4 @@
 Public Class LicenceTests
-    Private Shared Sub AssertUnregistered(form As ValteDex)
-        Assert.True(form.Register.Visible)
-        Assert.True(form.Remove_ads.Visible)
-        Assert.True(form.WebBrowser1.Visible)
-        form.Tab.SelectedTab = form.PieChart
-        Assert.True(form.NoPie.Visible)
-    End Sub
-
     <Fact>
     Sub EncryptedKeysDecryptBack()
         Using form = Started()

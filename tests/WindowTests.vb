@@ -4,11 +4,7 @@ Public Class WindowTests
         Using form = Started()
             Assert.Equal(740, form.Width)
             Assert.True(form.Height >= 640)
-            Assert.True(form.Register.Visible)
-            Assert.True(form.Remove_ads.Visible)
-            Assert.True(form.WebBrowser1.Visible)
-            form.Tab.SelectedTab = form.PieChart
-            Assert.True(form.NoPie.Visible)
+            AssertUnregistered(form)
         End Using
     End Sub
 
