@@ -115,15 +115,15 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             ValueScale(s, low, range)
             Dim rowHeight As Single = CSng(area.Height / s.Points.Count)
             Dim zero As Single = CSng(area.Left + -low / range * area.Width)
-            For i As Integer = 0 To s.Points.Count - 1
-                Dim p As DataPoint = s.Points(i)
-                Dim x As Single = CSng(area.Left + (p.YValues(0) - low) / range * area.Width)
-                Dim top As Single = area.Top + i * rowHeight
-                Using brush As New SolidBrush(Palette(0))
+            Using brush As New SolidBrush(Palette(0))
+                For i As Integer = 0 To s.Points.Count - 1
+                    Dim p As DataPoint = s.Points(i)
+                    Dim x As Single = CSng(area.Left + (p.YValues(0) - low) / range * area.Width)
+                    Dim top As Single = area.Top + i * rowHeight
                     g.FillRectangle(brush, Math.Min(zero, x), top + rowHeight * 0.15F, Math.Abs(x - zero), rowHeight * 0.7F)
-                End Using
-                g.DrawString(p.Label, Font, Brushes.Black, area.Left, top + rowHeight * 0.5F - Font.Height / 2)
-            Next
+                    g.DrawString(p.Label, Font, Brushes.Black, area.Left, top + rowHeight * 0.5F - Font.Height / 2)
+                Next
+            End Using
         End Sub
 
         Private Sub PaintLine(ByVal g As Graphics, ByVal area As Rectangle, ByVal s As Series)
