@@ -49,10 +49,10 @@ Partial Public Class ValteDex
     ''' Splits at the first "." and rebuilds the number from the part before it and the digits after
     ''' it. For example, "123.45" gives i = 4, first is parsed from "123.", and sec = ".45". With no
     ''' ".", or a "." at index 0, the whole string is parsed into first and sec stays empty. If the
-    ''' text does not convert to Single, the exception reaches Igual's Catch.
+    ''' text does not convert to Double, the exception reaches Igual's Catch.
     ''' </summary>
     Function formatNum(ByVal num As String)
-        Dim first As Single
+        Dim first As Double
         Dim sec As String = ""
         Dim len As Single = num.ToString.Length
         Dim i As Single = num.IndexOfAny(".") + 1

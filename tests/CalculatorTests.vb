@@ -44,7 +44,9 @@ Public Class CalculatorTests
             Assert.Equal("-2", Evaluated(form, "-3+1"))
             Assert.Equal("1", Evaluated(form, "8-4-3"))
             Assert.Equal("21", Evaluated(form, "3*(3+4"))
-            Assert.Equal("3*(3+4" & vbCrLf & "=21", String.Join(vbCrLf, form.Historial.Lines.Take(2)))
+            Assert.Equal("123450000", Evaluated(form, "12345*10000"))
+            Assert.Equal("123450000", form.Calculo.Text)
+            Assert.Equal("3*(3+4" & vbCrLf & "=21", String.Join(vbCrLf, form.Historial.Lines.Skip(3).Take(2)))
         End Using
     End Sub
 
