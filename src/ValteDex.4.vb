@@ -5,6 +5,7 @@ Partial Public Class ValteDex
         ' The previous chart is taken out of the container before a new one is built, so repeated
         ' calls leave only one chart in BarChart.
         BarChart.Controls.Remove(Chart1)
+        If Chart1 IsNot Nothing Then Chart1.Dispose()
         Dim Chartarea1 As New DataVisualization.Charting.ChartArea()
         Dim Legend1 As New DataVisualization.Charting.Legend()
         Dim Series1 As New DataVisualization.Charting.Series()
@@ -144,6 +145,7 @@ Partial Public Class ValteDex
         BarChart.Controls.Add(Chart1)
         ' The Bar chart type in this library draws horizontal bars.
         Me.Chart1.Series("Series1").ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Bar
+        Me.ResumeLayout()
     End Sub
 
     '-----------------------------------------------LINECHART---------------------------------------------
@@ -152,6 +154,7 @@ Partial Public Class ValteDex
         ' The previous chart is taken out of the container before a new one is built, so repeated
         ' calls leave only one chart in LineChart.
         LineChart.Controls.Remove(Chart2)
+        If Chart2 IsNot Nothing Then Chart2.Dispose()
         Dim Chartarea1 As New DataVisualization.Charting.ChartArea()
         Dim Legend1 As New DataVisualization.Charting.Legend()
         Dim Series1 As New DataVisualization.Charting.Series()
@@ -277,6 +280,7 @@ Partial Public Class ValteDex
         CType(Me.Chart2, System.ComponentModel.ISupportInitialize).EndInit()
         LineChart.Controls.Add(Chart2)
         Me.Chart2.Series("Series1").ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Line
+        Me.ResumeLayout()
     End Sub
 
     '-----------------------------------------------PIECHART---------------------------------------------
@@ -288,6 +292,7 @@ Partial Public Class ValteDex
             ' The previous chart is taken out of the container before a new one is built, so
             ' repeated calls leave only one chart in PieChart.
             PieChart.Controls.Remove(Chart3)
+            If Chart3 IsNot Nothing Then Chart3.Dispose()
             Dim Chartarea1 As New DataVisualization.Charting.ChartArea()
             Dim Legend1 As New DataVisualization.Charting.Legend()
             Dim Series1 As New DataVisualization.Charting.Series()
@@ -420,18 +425,21 @@ Partial Public Class ValteDex
             Me.Chart3.Series("Series1").ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.Pie
             ' 3D is switched on for the chart area after the chart is placed in its container.
             Me.Chart3.ChartAreas("ChartArea1").Area3DStyle.Enable3D = True
+            Me.ResumeLayout()
         End If
     End Sub
 
     '------------------------------------------GenCharts-------------------------------------------------
     Private Sub GenAllCharts()
         ' A failure in any generator skips the ones after it. If BarChartGen throws, the line and
-        ' pie charts are not rebuilt, and no error is shown.
+        ' pie charts are not rebuilt, and no error is shown. The generator that threw had
+        ' suspended the form's layout, which is resumed here.
         Try
             BarChartGen()
             LineChartGen()
             PieChartGen()
         Catch
+            Me.ResumeLayout()
         End Try
 
     End Sub

@@ -5,6 +5,13 @@ Public Class ChartTests
         Return Assert.Single(page.Controls.OfType(Of Chart)())
     End Function
 
+    Private Shared Function LaysOut(form As ValteDex) As Boolean
+        Dim laid As Boolean = False
+        AddHandler form.Layout, Sub() laid = True
+        form.PerformLayout()
+        Return laid
+    End Function
+
     <Fact>
     Sub BarAndLineChartsShowTheFilledSlotsInOrder()
         Using form = Started()
@@ -26,6 +33,7 @@ Public Class ChartTests
             For Each page In {form.BarChart, form.LineChart}
                 Assert.Equal(7, OnlyChart(page).Series("Series1").Points(1).YValues(0))
             Next
+            Assert.True(LaysOut(form))
         End Using
     End Sub
 
@@ -36,6 +44,7 @@ Public Class ChartTests
             form.memA3.Text = "Error"
             form.lblA3.Text = "Broken"
             Assert.Equal("Error", form.memA3.Text)
+            Assert.True(LaysOut(form))
         End Using
     End Sub
 End Class
