@@ -325,12 +325,17 @@ Partial Public Class ValteDex
             End If
             If result = DialogResult.Yes Then
                 Guardar_Click(Me, e)
-                ClearAllFields(1)
-                dataset1(False)
+                ' Guarda moves the baseline to the saved state only when the save succeeds, so a
+                ' cancelled or failed save keeps the session.
+                If setResultFIN = setResultINI Then
+                    ClearAllFields(1)
+                    dataset1(False)
+                End If
             End If
 
         Else
             ClearAllFields(1)
+            dataset1(False)
         End If
 
 
@@ -587,13 +592,13 @@ Partial Public Class ValteDex
 
 
         Try
-            ' With no command-line argument this index throws, and the empty Catch makes that the
-            ' normal start without a file. A path is passed when the program is opened through the
-            ' .FCS association registered above.
+            ' With no command-line argument this index throws, and the Catch makes that the normal
+            ' start without a file. A path is passed when the program is opened through the .FCS
+            ' association registered above; a path that cannot be read is reported.
             Dim Archivo As String = My.Application.CommandLineArgs(0)
             Leer(Archivo)
-        Catch
-
+        Catch ex As Exception
+            If My.Application.CommandLineArgs.Count > 0 Then MessageBox.Show("Cannot read file from disk. Original error: " & ex.Message)
         End Try
 
         'Desining
@@ -605,8 +610,8 @@ Partial Public Class ValteDex
     End Sub
 
     ''' <summary>
-    ''' Yes saves before closing, Cancel keeps the form open through e.Cancel, and No closes and
-    ''' drops the changes.
+    ''' Yes saves before closing, Cancel or a save that does not happen keeps the form open through
+    ''' e.Cancel, and No closes and drops the changes.
     ''' </summary>
     Private Sub Detail_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         dataset1(True)
@@ -618,6 +623,9 @@ Partial Public Class ValteDex
             End If
             If result = DialogResult.Yes Then
                 Guardar_Click(Me, e)
+                If setResultFIN <> setResultINI Then
+                    e.Cancel = True
+                End If
             End If
 
         End If

@@ -59,12 +59,20 @@ Public Class WindowTests
 
             form.Calculo.Text = "9"
             form.memA12.Text = "4"
+            ' A save that fails keeps the session, on New and on closing alike.
+            Dim gone As String = Path.Combine(TempDir(), "gone", "session.FCS")
+            form.FileName.Text = gone
+            Assert.Equal(2, Answering(DialogResult.Yes, AddressOf form.Nuevo.PerformClick))
+            Assert.Equal("9", form.Calculo.Text)
             Assert.Equal(1, Answering(DialogResult.No, AddressOf form.Nuevo.PerformClick))
             Assert.Equal("", form.Calculo.Text)
             Assert.Equal("", form.memA12.Text)
             Assert.Equal(0, Answering(DialogResult.Cancel, AddressOf form.Nuevo.PerformClick))
 
             form.Calculo.Text = "7"
+            form.FileName.Text = gone
+            Assert.Equal(2, Answering(DialogResult.Yes, AddressOf form.Close))
+            Assert.True(form.Visible)
             Assert.Equal(1, Answering(DialogResult.Cancel, AddressOf form.Close))
             Assert.True(form.Visible)
             Assert.Equal(1, Answering(DialogResult.No, AddressOf form.Close))

@@ -8,6 +8,7 @@ if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
 fi
 [ -n "$DISPLAY" ] || exec xvfb-run -a bash tests/run.sh
 dotnet build tests/ValteDex.Tests.vbproj -c Release
+# Load opens the runner's first argument as a session file, from the test folder: hence a full path.
 MONO_IOMAP=all mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-    tests/bin/Release/net48/ValteDex.Tests.dll -parallel none |
+    "$PWD/tests/bin/Release/net48/ValteDex.Tests.dll" -parallel none |
     awk '{ print } / Total: / { gsub(",", ""); print $3 - $5 - $7 - $9 " passed, " $5 + $7 " failed" }'
