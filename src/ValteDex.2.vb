@@ -64,7 +64,8 @@ Partial Public Class ValteDex
             first = num
         End If
 
-        Return first.ToString + sec
+        ' A number between -1 and 0 parses its integer part to 0, which would drop the sign.
+        Return If(num.StartsWith("-") And first = 0, "-", "") + first.ToString + sec
 
     End Function
 

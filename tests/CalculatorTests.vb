@@ -47,6 +47,7 @@ Public Class CalculatorTests
             Assert.Equal("123450000", Evaluated(form, "12345*10000"))
             Assert.Equal("123450000", form.Calculo.Text)
             Assert.Equal("3*(3+4" & vbCrLf & "=21", String.Join(vbCrLf, form.Historial.Lines.Skip(3).Take(2)))
+            Assert.Equal("-0.5", Evaluated(form, "1-1.5"))
         End Using
     End Sub
 
