@@ -1,8 +1,8 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting: Mono's build of that assembly
 ' throws NotImplementedException at ChartAreas.Add, and no served package has the control for
-' net48 under Mono. It holds only the members that ValteDex.4.vb calls and paints its series
-' plainly: Bar as horizontal bars, Line as a line through the points, Pie as slices by share of
-' the total (flat, even with Area3DStyle.Enable3D set), each point with its Label.
+' net48 under Mono. It holds only the members that ValteDex.ChartsAndLicence.vb calls and paints
+' its series plainly: Bar as horizontal bars, Line as a line through the points, Pie as slices by
+' share of the total (flat, even with Area3DStyle.Enable3D set), each point with its Label.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 
