@@ -172,7 +172,7 @@ Partial Public Class ValteDex
     Private Sub Label10_Click(sender As System.Object, e As System.EventArgs) Handles Label10.Click
         Diagnostics.Process.Start(PrinovexURL)
     End Sub
-    Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles ExpHistory.Click
+    Private Sub ExpHistory_Click(sender As System.Object, e As System.EventArgs) Handles ExpHistory.Click
         Dim w As StreamWriter
         Dim str As String = "ValteDex_History.txt"
         Try
@@ -613,7 +613,7 @@ Partial Public Class ValteDex
     ''' Yes saves before closing, Cancel or a save that does not happen keeps the form open through
     ''' e.Cancel, and No closes and drops the changes.
     ''' </summary>
-    Private Sub Detail_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ValteDex_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         dataset1(True)
         Dim result As DialogResult
         If setResultFIN <> setResultINI Then
