@@ -151,9 +151,9 @@ Partial Public Class ValteDex
         Calculo.Text = Calculo.Text & "+"
     End Sub
     Private Sub bPoint_Click(sender As System.Object, e As System.EventArgs) Handles bPoint.Click
-        ' When ulitimo_num returns False, the point is given a leading zero ("0.") instead of a
+        ' When ultimo_num returns False, the point is given a leading zero ("0.") instead of a
         ' bare ".".
-        If ulitimo_num(Calculo.Text) Then
+        If ultimo_num(Calculo.Text) Then
             Calculo.Text = Calculo.Text & "."
         Else
             Calculo.Text = Calculo.Text & "0."

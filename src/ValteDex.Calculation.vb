@@ -74,8 +74,8 @@ Partial Public Class ValteDex
     ''' as "3+" leaves the previous result on screen instead of showing "Error".
     ''' </summary>
     Private Sub Calculo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calculo.TextChanged
-        Dim lol As String = Parentesis(Calculo.Text)
-        If ulitimo_num(lol) = True Then Resultado.Text = Igual(lol)
+        Dim CalcText As String = Parentesis(Calculo.Text)
+        If ultimo_num(CalcText) = True Then Resultado.Text = Igual(CalcText)
 
 
         ' Unless Registered is set, every edit keeps the form at least 640 pixels tall.
@@ -90,7 +90,7 @@ Partial Public Class ValteDex
     ''' Returns True when the last character is ")" or converts to a Single. For empty input no
     ''' Return runs, so the result is Nothing, which the callers' tests treat as not True.
     ''' </summary>
-    Function ulitimo_num(ByVal CalcText As String)
+    Function ultimo_num(ByVal CalcText As String)
         Dim CalcText2 As String = CalcText
         Dim length As Single = CalcText.Length
         If length > 0 Then
@@ -100,7 +100,7 @@ Partial Public Class ValteDex
                 Return True
             End If
             Try
-                Dim trusted As Single = CalcText2
+                Dim lastDigit As Single = CalcText2
                 Return True
             Catch
                 Return False
@@ -117,7 +117,7 @@ Partial Public Class ValteDex
         Dim leng1 As Single = CalcText.Length - CalcText.Replace("(", "").Length
         Dim leng2 As Single = CalcText.Length - CalcText.Replace(")", "").Length
 
-        If leng2 < leng1 And ulitimo_num(CalcText) Then
+        If leng2 < leng1 And ultimo_num(CalcText) Then
             CalcText = CalcText + ")"
 
         End If
