@@ -679,9 +679,9 @@ Partial Public Class ValteDex
         ' Both snapshots must come from the same table layout, or they would never match even when
         ' nothing changed.
         If Fin Then
-            setResultFIN = myDataSet.GetXml().ToString()
+            setResultFIN = myDataSet.GetXml()
         Else
-            setResultINI = myDataSet.GetXml().ToString()
+            setResultINI = myDataSet.GetXml()
 
         End If
 

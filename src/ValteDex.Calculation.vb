@@ -12,9 +12,7 @@ Partial Public Class ValteDex
         Try
 
             Evaluator1 = New Evaluator
-            Dim resultad As String = Evaluator1.Eval(CalcTxt).ToString()
-
-            Return formatNum(resultad)
+            Return formatNum(Evaluator1.Eval(CalcTxt).ToString())
         Catch
             Return "Error"
         End Try
@@ -54,11 +52,11 @@ Partial Public Class ValteDex
     Function formatNum(ByVal num As String)
         Dim first As Double
         Dim sec As String = ""
-        Dim len As Single = num.ToString.Length
+        Dim len As Single = num.Length
         Dim i As Single = num.IndexOfAny(".") + 1
         If i > 1 Then
-            first = num.ToString.Substring(0, i)
-            sec = "." + num.ToString.Substring(i, len - i)
+            first = num.Substring(0, i)
+            sec = "." + num.Substring(i, len - i)
 
         Else
             first = num
