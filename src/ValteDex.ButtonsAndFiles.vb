@@ -168,7 +168,7 @@ Partial Public Class ValteDex
 
 #End Region
 
-#Region "Reace Click and Help"
+#Region "Product Link, Exports and Help"
     Private Sub Label10_Click(sender As System.Object, e As System.EventArgs) Handles Label10.Click
         Diagnostics.Process.Start(PrinovexURL)
     End Sub
